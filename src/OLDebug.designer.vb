@@ -69,6 +69,7 @@ Partial Class OLDebug
         Me.lvw.Size = New System.Drawing.Size(265, 249)
         Me.lvw.TabIndex = 3
         Me.lvw.UseCompatibleStateImageBehavior = False
+        Me.lvw.View = System.Windows.Forms.View.Details
         '
         '_lvw_ColumnHeader_1
         '

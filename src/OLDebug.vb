@@ -16,6 +16,7 @@ Public Class OLDebug
     Private objFolder As Outlook.MAPIFolder
     Private objItem As Outlook.ContactItem
     Private m_SortingColumn As ColumnHeader
+    Private m_SortOrder As SortOrder
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -75,7 +76,9 @@ Public Class OLDebug
             ' Two lines are added per folder. The text before the first "-" of this line is what
             ' ListBox1_SelectedIndexChanged uses as the folder name.
             ListBox1.Items.Add(objFolder.Name & "-" & objFolder.DefaultItemType & "-" & strAccount & "-" & objFolder.Parent.name & "_" & objFolder.EntryID)
+            colAdressFoldersTag.Add(objFolder.EntryID)
             ListBox1.Items.Add(objFolder.Name & " (" + objFolder.Parent.name + ")")
+            colAdressFoldersTag.Add(objFolder.EntryID)
             On Error GoTo 0
         Next
 
@@ -218,5 +221,20 @@ Error_Handler:
 
         ' Collections are 1-based, while SelectedIndex is 0-based.
         Loadfolder(fname, colAdressFoldersTag(ListBox1.SelectedIndex + 1))
+    End Sub
+
+    ''' <summary>
+    ''' Sorts lvw by the clicked column, ascending; a second click on the same column sorts it
+    ''' descending, the next ascending again.
+    ''' </summary>
+    Private Sub lvw_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles lvw.ColumnClick
+        If m_SortingColumn Is lvw.Columns(e.Column) AndAlso m_SortOrder = SortOrder.Ascending Then
+            m_SortOrder = SortOrder.Descending
+        Else
+            m_SortOrder = SortOrder.Ascending
+        End If
+        m_SortingColumn = lvw.Columns(e.Column)
+        lvw.ListViewItemSorter = New OLListViewSort.clsListviewSorter(e.Column, m_SortOrder)
+        lvw.Sort()
     End Sub
 End Class
