@@ -30,11 +30,15 @@ Public Class OLDebug
             ' Each store is listed as "Name - PstPath".
             ListBox1.Items.Add(Store.Name & " - " & Store.PstPath)
         Next
+        redemp.Logoff()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim y As Integer
         Dim objProfile As Object
+
+        ' Kept off during the walk, as a second click there would restart it under the first.
+        Button2.Enabled = False
 
         'Delete the current contents of the mapifolders collection object
 
@@ -63,7 +67,10 @@ Public Class OLDebug
             On Error GoTo 0
             objFolder = objProfile.GetNext()
         Loop
+        Button2.Enabled = True
 
+        ' The list starts again with the tags, so that line i has tag i + 1.
+        ListBox1.Items.Clear()
         For Each objFolder In colAdressFolders
             objProfile = objFolder.PropertyAccessor
             ' Stays "UNKNOWN" when GetProperty fails, because Resume Next skips the assignment.
@@ -73,8 +80,7 @@ Public Class OLDebug
             strAccount = objProfile.GetProperty("http://schemas.microsoft.com/mapi/proptag/0x3613001F")
 
 
-            ' Two lines are added per folder. The text before the first "-" of this line is what
-            ' ListBox1_SelectedIndexChanged uses as the folder name.
+            ' Two lines are added per folder, each with the folder's EntryID as its tag.
             ListBox1.Items.Add(objFolder.Name & "-" & objFolder.DefaultItemType & "-" & strAccount & "-" & objFolder.Parent.name & "_" & objFolder.EntryID)
             colAdressFoldersTag.Add(objFolder.EntryID)
             ListBox1.Items.Add(objFolder.Name & " (" + objFolder.Parent.name + ")")
@@ -216,8 +222,11 @@ Error_Handler:
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         Dim fname As String
 
-        ' Takes the text before the first "-", e.g. "Contacts-2-..." gives "Contacts".
-        fname = ListBox1.Text.Substring(0, InStr(ListBox1.Text, "-") - 1)
+        ' Only the lines of "AddressLists" have a tag; a store line, or none, loads nothing.
+        If ListBox1.SelectedIndex < 0 Or ListBox1.SelectedIndex >= colAdressFoldersTag.Count Then Exit Sub
+
+        ' Each folder has two lines, so line i belongs to folder i \ 2 + 1.
+        fname = colAdressFolders(ListBox1.SelectedIndex \ 2 + 1).Name
 
         ' Collections are 1-based, while SelectedIndex is 0-based.
         Loadfolder(fname, colAdressFoldersTag(ListBox1.SelectedIndex + 1))

@@ -46,7 +46,7 @@ Public Class OLListViewSort
                 If IsNumeric(string_x) And IsNumeric(string_y) Then
                     ' A numeric compare puts "9" before "10", whereas String.Compare would put
                     ' "10" first.
-                    Return Val(string_x).CompareTo(Val(string_y))
+                    Return CDbl(string_x).CompareTo(CDbl(string_y))
                 ElseIf IsDate(string_x) And IsDate(string_y) Then
                     ' Date.Parse uses the current culture, matching IsDate.
                     Return Date.Parse(string_x).CompareTo(Date.Parse(string_y))
@@ -57,7 +57,7 @@ Public Class OLListViewSort
             Else
                 ' Descending order swaps the operands instead of negating the result.
                 If IsNumeric(string_x) And IsNumeric(string_y) Then
-                    Return Val(string_y).CompareTo(Val(string_x))
+                    Return CDbl(string_y).CompareTo(CDbl(string_x))
                 ElseIf IsDate(string_x) And IsDate(string_y) Then
                     Return Date.Parse(string_y).CompareTo(Date.Parse(string_x))
                 Else

@@ -7,7 +7,7 @@ Imports Outlook = Microsoft.Office.Interop.Outlook
 Module OLMain
     Public olNS As Outlook.NameSpace
     Public colAdressFolders As Collection
-    Public colAdressFoldersTag As Collection
+    Public colAdressFoldersTag As New Collection
     Public colDistList As Collection
     Public AllowEvaluation As Boolean
 

@@ -12,6 +12,10 @@ Namespace Redemption
                 Stores.Add(New RDOStore With {.Name = store.@Name, .PstPath = store.@PstPath})
             Next
         End Sub
+
+        Public Sub Logoff()
+            Stores.Clear()
+        End Sub
     End Class
 
     Public Class RDOStore

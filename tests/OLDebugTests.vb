@@ -31,8 +31,9 @@ Public Class OLDebugTests
             </Store>
         </Profile>
 
-    ''' <summary>Connects to the profile as Sub Main does and opens the Debug window.</summary>
+    ''' <summary>Connects to the profile as Sub Main does, on no earlier listing, and opens the Debug window.</summary>
     Private Function OpenDebug() As OLDebug
+        colAdressFoldersTag = New Collection
         Dim path As String = IO.Path.GetTempFileName()
         m_Profile.Save(path)
         Environment.SetEnvironmentVariable("OUTLOOK_PROFILE", path)
@@ -64,10 +65,12 @@ Public Class OLDebugTests
     <Fact>
     Sub ChoosingAFolderLoadsItsOwnContactsAndListsOnce()
         Dim form = OpenDebug()
+        form.Button1.PerformClick()
         form.Button2.PerformClick()
-        form.ListBox1.SelectedIndex = 0
+        form.Button2.PerformClick()
+        form.ListBox1.SelectedIndex = 1
         Assert.Equal({"Miller, Tom|0171 111", "Family|Contacts"}, Rows(form.lvw))
-        form.ListBox1.SelectedIndex = 6
+        form.ListBox1.SelectedIndex = form.ListBox1.Items.Count - 1
         Assert.Equal({"Old, Pat|0152 222", "Former colleagues|Contacts"}, Rows(form.lvw))
         form.ListBox1.SelectedIndex = 0
         Assert.Equal({"Family", "Former colleagues"}, colDistList.Cast(Of Outlook.DistListItem).Select(Function(d) d.DLName).ToArray())
@@ -79,6 +82,8 @@ Public Class OLDebugTests
         Dim form = OpenDebug()
         form.Button1.PerformClick()
         Assert.Equal({"Main - C:\Mail\main.pst", "Archive - D:\Archive\archive.pst"}, form.ListBox1.Items.Cast(Of String).ToArray())
+        form.ListBox1.SelectedIndex = 0
+        Assert.Empty(form.lvw.Items)
         form.Close()
     End Sub
 
