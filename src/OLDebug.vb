@@ -74,14 +74,14 @@ Public Class OLDebug
         For Each objFolder In colAdressFolders
             objProfile = objFolder.PropertyAccessor
             ' Stays "UNKNOWN" when GetProperty fails, because Resume Next skips the assignment.
-            Dim strAccount As String = "UNKNOWN"
+            Dim strContainerClass As String = "UNKNOWN"
 
             On Error Resume Next
-            strAccount = objProfile.GetProperty("http://schemas.microsoft.com/mapi/proptag/0x3613001F")
+            strContainerClass = objProfile.GetProperty("http://schemas.microsoft.com/mapi/proptag/0x3613001F")
 
 
             ' Two lines are added per folder, each with the folder's EntryID as its tag.
-            ListBox1.Items.Add(objFolder.Name & "-" & objFolder.DefaultItemType & "-" & strAccount & "-" & objFolder.Parent.name & "_" & objFolder.EntryID)
+            ListBox1.Items.Add(objFolder.Name & "-" & objFolder.DefaultItemType & "-" & strContainerClass & "-" & objFolder.Parent.name & "_" & objFolder.EntryID)
             colAdressFoldersTag.Add(objFolder.EntryID)
             ListBox1.Items.Add(objFolder.Name & " (" + objFolder.Parent.name + ")")
             colAdressFoldersTag.Add(objFolder.EntryID)

@@ -2,29 +2,29 @@ Imports Outlook = Microsoft.Office.Interop.Outlook
 
 Public Class OLDebugTests
 
-    Private Const Account As String = "http://schemas.microsoft.com/mapi/proptag/0x3613001F"
+    Private Const ContainerClass As String = "http://schemas.microsoft.com/mapi/proptag/0x3613001F"
 
     ''' <summary>
     ''' Two stores, each with a folder "Contacts"; the first also has "Club" below its Contacts
-    ''' and an "Inbox" without the account property.
+    ''' and an "Inbox" without the container class property.
     ''' </summary>
     Private ReadOnly m_Profile As XElement =
         <Profile>
             <Store Name="Main" PstPath="C:\Mail\main.pst">
                 <Folder Name="Contacts" DefaultItemType="2">
-                    <Property Name=<%= Account %> Value="anna@example.org"/>
+                    <Property Name=<%= ContainerClass %> Value="IPF.Contact"/>
                     <Contact FileAs="Miller, Tom" Mobile="0171 111"/>
                     <Contact FileAs="Cole, Sam"/>
                     <DistList Name="Family"/>
                     <Folder Name="Club" DefaultItemType="2">
-                        <Property Name=<%= Account %> Value="anna@example.org"/>
+                        <Property Name=<%= ContainerClass %> Value="IPF.Contact"/>
                     </Folder>
                 </Folder>
                 <Folder Name="Inbox" DefaultItemType="0"/>
             </Store>
             <Store Name="Archive" PstPath="D:\Archive\archive.pst">
                 <Folder Name="Contacts" DefaultItemType="2">
-                    <Property Name=<%= Account %> Value="old@example.org"/>
+                    <Property Name=<%= ContainerClass %> Value="IPF.Contact"/>
                     <Contact FileAs="Old, Pat" Mobile="0152 222"/>
                     <DistList Name="Former colleagues"/>
                 </Folder>
@@ -54,10 +54,10 @@ Public Class OLDebugTests
         Dim main = olNS.Folders.Item(1).Folders, archive = olNS.Folders.Item(2).Folders
         Dim contacts = main.Item(1), club = contacts.Folders.Item(1), inbox = main.Item(2)
         Assert.Equal({
-            "Contacts-2-anna@example.org-Main_" & contacts.EntryID, "Contacts (Main)",
-            "Club-2-anna@example.org-Contacts_" & club.EntryID, "Club (Contacts)",
+            "Contacts-2-IPF.Contact-Main_" & contacts.EntryID, "Contacts (Main)",
+            "Club-2-IPF.Contact-Contacts_" & club.EntryID, "Club (Contacts)",
             "Inbox-0-UNKNOWN-Main_" & inbox.EntryID, "Inbox (Main)",
-            "Contacts-2-old@example.org-Archive_" & archive.Item(1).EntryID, "Contacts (Archive)"},
+            "Contacts-2-IPF.Contact-Archive_" & archive.Item(1).EntryID, "Contacts (Archive)"},
             form.ListBox1.Items.Cast(Of String).ToArray())
         form.Close()
     End Sub
